@@ -1,5 +1,9 @@
 Option Explicit On
 Option Strict On
+
+Imports System.Security.Cryptography
+Imports System.IO
+
 Public Class Main
     Public CommandLine As String
     Private WithEvents mobjFileSystemWatcher As New System.IO.FileSystemWatcher
@@ -87,4 +91,32 @@ Public Class Main
         End If
 
     End Sub
+
+    Private Sub EncryptTextFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EncryptTextFileToolStripMenuItem.Click
+        Dim objOpenFileDialog As New OpenFileDialog
+        objOpenFileDialog.Filter = "Text files (*.txt)|*.txt"
+        If objOpenFileDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
+        Dim strWachtwoord As String = InputBox("Wachtwoord:", "Encrypt Text File")
+        If strWachtwoord = "" Then
+            Exit Sub
+        End If
+        lognaarlistbox("Versleuteld: " & VersleutelBestand(objOpenFileDialog.FileName, strWachtwoord))
+    End Sub
+
+    Public Shared Function VersleutelBestand(ByVal strBestand As String, ByVal strWachtwoord As String) As String
+        Using objSleutel As New Rfc2898DeriveBytes(strWachtwoord, 16, 10000), objAes As Aes = Aes.Create()
+            objAes.Key = objSleutel.GetBytes(32)
+            Using objUitvoer As FileStream = File.Create(strBestand & ".enc")
+                objUitvoer.Write(objSleutel.Salt, 0, 16)
+                objUitvoer.Write(objAes.IV, 0, 16)
+                Using objCrypto As New CryptoStream(objUitvoer, objAes.CreateEncryptor(), CryptoStreamMode.Write)
+                    Dim bytTekst() As Byte = File.ReadAllBytes(strBestand)
+                    objCrypto.Write(bytTekst, 0, bytTekst.Length)
+                End Using
+            End Using
+        End Using
+        Return strBestand & ".enc"
+    End Function
 End Class
