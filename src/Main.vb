@@ -67,7 +67,7 @@ Public Class Main
     End Sub
 
     Private Sub mobjFileSystemWatcher_Error(ByVal sender As Object, ByVal e As System.IO.ErrorEventArgs) Handles mobjFileSystemWatcher.Error
-        lognaarlistbox("Error: ")
+        lognaarlistbox("Error: " & e.GetException().Message)
 
     End Sub
 
