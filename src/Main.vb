@@ -12,7 +12,7 @@ Public Class Main
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With mobjFileSystemWatcher
             .Path = "C:\Windows\"
             .Filter = "*.*"
@@ -75,7 +75,7 @@ Public Class Main
         lognaarlistbox("Hernoemd: " & e.FullPath)
     End Sub
 
-    Private Sub FileSystemWatcher1_Changed(ByVal sender As System.Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher.Changed
+    Private Sub FileSystemWatcher_Changed(ByVal sender As System.Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher.Changed
 
     End Sub
 
