@@ -54,7 +54,7 @@ Module Main2
             Loop
 
         Catch ex As Exception
-            MsgBox("There was a problem runing the Auto Update." & Chr(13) & "Please Contact [contact info]" & Chr(13) & ex.Message, MsgBoxStyle.Critical, Nothing)
+            MsgBox("There was a problem runing the Auto Update." & vbCr & "Please Contact [contact info]" & vbCr & ex.Message, MsgBoxStyle.Critical, Nothing)
         End Try
 
     End Sub

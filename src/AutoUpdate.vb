@@ -11,10 +11,10 @@ Public Class AutoUpdate
         Dim Lines() As String
         Dim NewVersion As Version
         Try
-            Lines = New System.Net.WebClient().DownloadString(UpdateUrl & "update.txt").Split(New Char() {ChrW(13), ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)
+            Lines = New System.Net.WebClient().DownloadString(UpdateUrl & "update.txt").Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
             NewVersion = New Version(Lines(0))
         Catch ex As Exception
-            MsgBox("The update could not be checked." & Chr(13) & ex.Message, MsgBoxStyle.Critical, Nothing)
+            MsgBox("The update could not be checked." & vbCr & ex.Message, MsgBoxStyle.Critical, Nothing)
             Return False
         End Try
 
